@@ -10,13 +10,13 @@ Partial Public Class Form1
     ''' Row 0 holds the numeric key built in hyoji. Rows 1 to 5 hold the five strings of one
     ''' cluster.
     ''' </summary>
-    Private mojiDB(,) As String
+    Private mojiDB(5, 73) As String
     Private clicFlug As Boolean
     ''' <summary>
     ''' This holds the five strings of the current cluster, indexed by position, with 0 as the
     ''' centre.
     ''' </summary>
-    Public arry() As String
+    Public arry(4) As String
     Private myKasol As Short            '画面上のカーソルの位置（カーソルの手前までの長さ）
     Private startKasol As Short         '記憶するカーソル位置（カーソルの手前の長さ）
     Private henkanji_starKasol As Short '記憶するカーソル位置（カーソルの手前の長さ、変換時に使用）
@@ -608,6 +608,29 @@ Partial Public Class Form1
 
         '     IME確定（実際には無変換ボタンによるものです；＿；）
         '        'VBAでは作成不可能なIMEからの返信を戻すという命令ボタンの設置
+        Label1.Text = CStr(startKasol)
+        Label2.Text = CStr(selectKasol_long)
+        Label3.Text = CStr(myKasol)
+
+    End Sub
+    '****変換後の単語で文章を検索する（Button10）
+    Private Sub s_kanjiKensaku()
+
+        ' IME が選択範囲（henkanji_starKasol から henkanji_selectKasol_long 文字）を変換した後の単語の長さ
+        sMojiLength = henkanji_selectKasol_long - (henkanmae_bun_Long - CShort(RichTextBox1.Text.Length))
+
+        Call s_Kensaku(RichTextBox1.Text.Substring(henkanji_starKasol, sMojiLength))
+
+        kanji_Flug = False
+
+        '単語の後ろを新しい検索の開始位置にする
+        myKasol = henkanji_starKasol + sMojiLength
+        startKasol = myKasol
+        selectKasol_long = 0
+
+        RichTextBox1.Focus()
+        RichTextBox1.Select(CInt(startKasol), CInt(selectKasol_long))
+
         Label1.Text = CStr(startKasol)
         Label2.Text = CStr(selectKasol_long)
         Label3.Text = CStr(myKasol)

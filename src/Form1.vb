@@ -26,7 +26,38 @@ Partial Public Class Form1
     Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
     Friend WithEvents Label9 As System.Windows.Forms.Label
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private tuch_no_flug As Boolean
+    Private richtex1_Font As String
+    Private richtex1_Font_size As Single
+    Private richtex1_style As Short
+    Private richtex1_forecolor As Color
+    Private moji_S As Short
+    Private kubun_motohe As Boolean
+    Private blnZenmen As Boolean
+    Private blnKanjihenkan As Boolean
+    Private R, G, B As Short
+    Private SR, SG, SB As Short
+    Private Haichi As Short
+    Private Moji_haichi As Short
+    Private myKoe_name_Eng As String = ""
+    Private clip_Yomi As Boolean
+    Private blnSubmoji As Boolean
+    Private kubun_start_flug As Boolean
+    Private kakudai_flug As Boolean
+    Public blnTouroku As Boolean        'Form4 で文章を登録した
+    Public form4_Kidou_FL As Boolean    'Form4 が開いている
+
+    'IME のキーを送る
+    Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As Integer)
+
+    '文章を話す。ステータスバーに表示し (Form4 が最後に話した文章として読む)、変換して発声する
+    Public Sub s_Hanasu(ByVal text As String)
+        ToolStripStatusLabel1.Text = text
+        s_Onseihennkan(text)
+        s_Hatusei(koE)
+    End Sub
+
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '2015/5/8終了時に設定を保存する
         If myKoe_name_Eng <> "" Then
             My.Settings.myKoe_name_Eng = myKoe_name_Eng
@@ -117,7 +148,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i, j As Integer
         'ファイルチェック
         Dim fileYes As Boolean = System.IO.Directory.Exists("C:\q_talk_E")
@@ -358,6 +389,15 @@ Partial Public Class Form1
         End If
         s_Listtenkai()
         Call s_Kensaku(RichTextBox1.SelectedText)
+    End Sub
+    '文例ファイルの保存（s_yousoFile が読む形で書く）
+    Private Sub s_yousodatahozon()
+        Dim fileWriter As New System.IO.StreamWriter("C:\q_talk_E\data\bunrei.txt", False, System.Text.Encoding.GetEncoding("shift_jis"))
+        For i As Integer = 0 To UBound(strBunrei, 2)
+            Dim Buntemp As String = strBunrei(0, i).Replace(vbCrLf, "/").Replace(vbLf, "&").Replace(vbCr, "%")
+            fileWriter.Write(Buntemp & "#" & strBunrei(1, i) & "#" & strBunrei(2, i) & "#" & strBunrei(3, i) & vbCrLf)
+        Next
+        fileWriter.Close()
     End Sub
     ''ListView1の更新文例
     Public Sub s_Listtenkai()

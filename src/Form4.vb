@@ -263,9 +263,9 @@ Public Class Form4
             End If
         End If
 
-        ' The existing entries are searched only when Form1.Kubun is 1. On a match, the stored
+        ' The existing entries are searched only when Form1.kubun_data is 1 (全部). On a match, the stored
         ' fields and category are loaded and the language guess is skipped.
-        If Form1.Kubun = 1 Then
+        If Form1.kubun_data = 1 Then
             With Form1
                 For i = 0 To UBound(.strBunrei, 2)
                     If toroku_Word = .strBunrei(0, i) OrElse toroku_Word = .strBunrei(3, i) Then
