@@ -115,14 +115,17 @@ Public Class Form1Tests
         Dim saved As String(,) = Nothing
         Run(Sub()
                 Dim f = MainForm()
-                f.RadioButton7.Checked = False
                 f.blnTouroku = True
+                '改行は / & % として書かれ、読み戻すと元に戻る
+                f.strBunrei(0, 6) = "おはよう" & vbCrLf & "ござい" & vbLf & "ます" & vbCr & "。"
                 f.Close()
                 saved = f.strBunrei
             End Sub)
         Dim lines = IO.File.ReadAllLines(DataFile, Text.Encoding.GetEncoding("shift_jis"))
         Assert.Equal(12, lines.Length)
         Assert.Equal(lines.OrderByDescending(Function(s) s.Split("#"c)(0), StringComparer.CurrentCulture), lines)
-        Run(Sub() Assert.Equal(saved, MainForm().strBunrei))
+        Assert.Contains("おはよう/ござい&ます%。#5#おはようございます#Good morning", lines)
+        '/ は Environment.NewLine として読み戻される
+        Run(Sub() Assert.Equal(saved.Cast(Of String).Select(Function(s) s.Replace(vbCrLf, Environment.NewLine)), MainForm().strBunrei.Cast(Of String)))
     End Sub
 End Class
