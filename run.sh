@@ -34,7 +34,7 @@ if [ "$1" = test ]; then
     export XDG_CONFIG_HOME="$PWD/.config" XDG_DATA_HOME="$PWD/.local"
     packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
     runner="$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
-    exec xvfb-run -a mono "$runner" talking.Tests.dll -parallel none
+    exec xvfb-run -a mono "$runner" talking.Tests.dll -parallel none -noappdomain
 fi
 
 dotnet build src/talking.vbproj -c Release -nologo -v q

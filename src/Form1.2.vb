@@ -711,4 +711,76 @@ Partial Public Class Form1
 
     End Sub
 
+    ''***************************************************************
+    '文章登録（Form4 が開いていなければ開く）
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
+        If form4_Kidou_FL = False Then
+            Form4.Show()
+        End If
+    End Sub
+
+    '話す
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If CheckBox1.Checked = True Then
+            Call s_Hatusei_Eng(RichTextBox1.Text)
+        Else
+            Call s_Hanasu(RichTextBox1.Text)
+        End If
+    End Sub
+
+    'クリア
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        RichTextBox1.Text = ""
+        myKasol = 0
+        startKasol = 0
+        selectKasol_long = 0
+        Call s_Kensaku("")
+    End Sub
+
+    '区分（共通 0、全部 1、挨拶 5、名前 6、好み 7、嫌い 8）
+    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged, RadioButton7.CheckedChanged, RadioButton8.CheckedChanged, RadioButton9.CheckedChanged, RadioButton10.CheckedChanged, RadioButton11.CheckedChanged
+        kubun_motohe = RadioButton7.Checked
+        If CType(sender, RadioButton).Checked = False Then Exit Sub
+        Select Case True
+            Case RadioButton6.Checked
+                kubun_data = 0
+            Case RadioButton7.Checked
+                kubun_data = 1
+            Case RadioButton8.Checked
+                kubun_data = 5
+            Case RadioButton9.Checked
+                kubun_data = 6
+            Case RadioButton10.Checked
+                kubun_data = 7
+            Case RadioButton11.Checked
+                kubun_data = 8
+        End Select
+        '起動中（文例を読む前）は検索しない
+        If kubun_start_flug = True Then
+            Call s_Kensaku(RichTextBox1.SelectedText)
+        End If
+    End Sub
+
+    '枠
+    Private Sub RadioButton12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton12.CheckedChanged
+        ListView1.GridLines = RadioButton12.Checked
+    End Sub
+
+    '前面
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        blnZenmen = CheckBox2.Checked
+        Me.TopMost = blnZenmen
+    End Sub
+
+    '拡大（作業領域の高さいっぱい）と元に戻す
+    Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton16.Click
+        If kakudai_flug = False Then
+            Me.Top = Screen.GetWorkingArea(CType(Me, Control)).Top
+            Me.Height = Screen.GetWorkingArea(CType(Me, Control)).Height
+            kakudai_flug = True
+        Else
+            Call s_mojiichi()
+        End If
+    End Sub
+
 End Class

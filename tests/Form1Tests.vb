@@ -11,9 +11,9 @@ Public Class Form1Tests
                 Assert.Equal(New Point(385, 117), f.Panel2.Location)
                 Assert.Equal(600, f.Height)
                 ClearText()
-                f.s_Kensaku("")
+                Choose(f.RadioButton6)
                 '区分 0（共通）の文章だけ
-                Assert.Equal(6, f.ListView1.Items.Count)
+                Assert.Equal(Phrases("0").Count, f.ListView1.Items.Count)
                 Assert.Contains("漢字の練習をしています", Listed())
                 Assert.DoesNotContain("おはようございます", Listed())
             End Sub)
@@ -117,12 +117,13 @@ Public Class Form1Tests
                 Dim f = MainForm()
                 f.blnTouroku = True
                 '改行は / & % として書かれ、読み戻すと元に戻る
-                f.strBunrei(0, 6) = "おはよう" & vbCrLf & "ござい" & vbLf & "ます" & vbCr & "。"
-                f.Close()
+                Dim k = Enumerable.Range(0, f.strBunrei.GetLength(1)).First(Function(i) f.strBunrei(3, i) = "Good morning")
+                f.strBunrei(0, k) = "おはよう" & vbCrLf & "ござい" & vbLf & "ます" & vbCr & "。"
+                CloseMainForm()
                 saved = f.strBunrei
             End Sub)
         Dim lines = IO.File.ReadAllLines(DataFile, Text.Encoding.GetEncoding("shift_jis"))
-        Assert.Equal(12, lines.Length)
+        Assert.Equal(saved.GetLength(1), lines.Length)
         Assert.Equal(lines.OrderByDescending(Function(s) s.Split("#"c)(0), StringComparer.CurrentCulture), lines)
         Assert.Contains("おはよう/ござい&ます%。#5#おはようございます#Good morning", lines)
         '/ は Environment.NewLine として読み戻される

@@ -26,6 +26,7 @@ Friend Module UI
         t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Run(AddressOf DisposeMainForm)
         Return t
     End Function
 
@@ -65,6 +66,20 @@ Friend Module UI
         Return f
     End Function
 
+    ''' <summary>Closes the main window as the user does.</summary>
+    Public Sub CloseMainForm()
+        Dim f = MainForm()
+        f.Close()
+        'Mono leaves the tool strip's combo box to a finalizer, which fails off the forms' thread
+        f.ToolStripComboBox1.Dispose()
+    End Sub
+
+    Private Sub DisposeMainForm()
+        Dim f As Form1 = Global.talking.My.MyProject.Forms.Form1
+        f.Dispose()
+        f.ToolStripComboBox1.Dispose()
+    End Sub
+
     ''' <summary>Raises a control's event as the user's action would (OnMouseDown, OnClick, ...).</summary>
     Public Sub Raise(c As Control, name As String, Optional x As Integer = 0, Optional y As Integer = 0, Optional button As MouseButtons = MouseButtons.Left)
         Dim m = GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic)
@@ -88,6 +103,18 @@ Friend Module UI
         f.RichTextBox1.Text = ""
         Raise(f.RichTextBox1, "Click")
     End Sub
+
+    ''' <summary>Clicks a category, even when it already looks chosen (Form4 may have changed kubun_data).</summary>
+    Public Sub Choose(rb As RadioButton)
+        rb.Checked = False
+        rb.Checked = True
+    End Sub
+
+    ''' <summary>The Japanese texts of the phrases of category k.</summary>
+    Public Function Phrases(k As String) As List(Of String)
+        Dim b = MainForm().strBunrei
+        Return Enumerable.Range(0, b.GetLength(1)).Where(Function(i) b(1, i) = k).Select(Function(i) b(0, i)).ToList()
+    End Function
 
     ''' <summary>The Japanese texts (column 1) that the phrase list shows.</summary>
     Public Function Listed() As List(Of String)
