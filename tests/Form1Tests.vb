@@ -106,6 +106,9 @@ Public Class Form1Tests
                 Tap(55, 55, 55, 55)     'あ
                 Assert.Equal("かあ", f.RichTextBox1.Text)
                 Assert.Equal("あ", f.RichTextBox1.SelectedText)
+                f.Button10.PerformClick()   '無変換も新しい検索語
+                Tap(55, 55, 55, 55)
+                Assert.Equal("あ", f.RichTextBox1.SelectedText)
                 Assert.Equal({"あいさつをします", "お会いできてうれしいです"}, Listed().OrderBy(Function(s) s))
             End Sub)
     End Sub

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Form1's buttons and choices: category, speak, clear, window.</summary>
 Public Class HandlerTests
 
@@ -23,25 +21,18 @@ Public Class HandlerTests
 
     <Fact>
     Public Sub Speak_JapaneseThroughAquesTalk_EnglishThroughSapi()
-        Dim said As New StringWriter()
-        Dim stderr = Console.Error
-        Console.SetError(said)
-        Try
-            Run(Sub()
-                    Dim f = MainForm()
-                    f.RichTextBox1.Text = "水をください"
-                    f.Button4.PerformClick()
-                    Assert.Equal("水をください", f.ToolStripStatusLabel1.Text)
-                    Assert.Equal("みずをください", koE)
-                    f.CheckBox1.Checked = True
-                    f.RichTextBox1.Text = "Water, please"
-                    f.Button4.PerformClick()
-                    f.CheckBox1.Checked = False
-                End Sub)
-        Finally
-            Console.SetError(stderr)
-        End Try
-        Assert.Equal("SAPI: rate=0 text=Water, please", said.ToString().Trim())
+        Dim said = StderrOf(Sub()
+                                Dim f = MainForm()
+                                f.RichTextBox1.Text = "水をください"
+                                f.Button4.PerformClick()
+                                Assert.Equal("水をください", f.ToolStripStatusLabel1.Text)
+                                Assert.Equal("みずをください", koE)
+                                f.CheckBox1.Checked = True
+                                f.RichTextBox1.Text = "Water, please"
+                                f.Button4.PerformClick()
+                                f.CheckBox1.Checked = False
+                            End Sub)
+        Assert.Equal({"SAPI: rate=0 text=Water, please"}, said)
     End Sub
 
     <Fact>

@@ -24,7 +24,7 @@ Public Class KanjiTests
     End Sub
 
     <Fact>
-    Public Sub Confirm_EndsTheConversion_AndTheCursorStartsANewTerm()
+    Public Sub ConfirmOrKeyboardPress_EndsTheConversion_AndTheCursorStartsANewTerm()
         Run(Sub()
                 Dim f = MainForm()
                 ClearText()
@@ -36,6 +36,12 @@ Public Class KanjiTests
                 Tap(55, 55, 55, 55)     'あ
                 Assert.Equal("あ", f.RichTextBox1.SelectedText)
                 Assert.Equal(1, f.RichTextBox1.SelectionStart)
+                '右クリックで変換（migi_Kanji）、キーボードを押すと確定して新しい検索語
+                Raise(f.PictureBox1, "MouseDown", 55, 55, MouseButtons.Right)
+                Assert.Equal("文章検索", f.Button10.Text)
+                Tap(55, 55, 55, 55)     'あ
+                Assert.Equal("かああ", f.RichTextBox1.Text)
+                Assert.Equal("あ", f.RichTextBox1.SelectedText)
             End Sub)
     End Sub
 End Class

@@ -43,28 +43,21 @@ Public Class SpeechTests
 
     <Fact>
     Public Sub EnglishSpeech_ReachesSapiWithTheEnglishRate()
-        Dim said As New StringWriter()
-        Dim stderr = Console.Error
-        Console.SetError(said)
-        Try
-            Run(Sub()
-                    Dim f = MainForm()
-                    Speed_N_Eng = 3
-                    ClearText()
-                    Dim f4 = Global.talking.My.MyProject.Forms.Form4
-                    f4.Show()
-                    f4.TextBox3.Text = "Good morning"
-                    f4.Button2.PerformClick()
-                    f4.Close()
-                    f.RadioButton3.Checked = True
-                    f.CheckBox1.Checked = True
-                    Tap(55, 55, 30, 30)     'b
-                    f.CheckBox1.Checked = False
-                End Sub)
-        Finally
-            Console.SetError(stderr)
-            Speed_N_Eng = 0
-        End Try
-        Assert.Equal({"SAPI: rate=3 text=Good morning", "SAPI: rate=3 text=b"}, said.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+        Dim said = StderrOf(Sub()
+                                Dim f = MainForm()
+                                Speed_N_Eng = 3
+                                ClearText()
+                                Dim f4 = Global.talking.My.MyProject.Forms.Form4
+                                f4.Show()
+                                f4.TextBox3.Text = "Good morning"
+                                f4.Button2.PerformClick()
+                                f4.Close()
+                                f.RadioButton3.Checked = True
+                                f.CheckBox1.Checked = True
+                                Tap(55, 55, 30, 30)     'b
+                                f.CheckBox1.Checked = False
+                                Speed_N_Eng = 0
+                            End Sub)
+        Assert.Equal({"SAPI: rate=3 text=Good morning", "SAPI: rate=3 text=b"}, said)
     End Sub
 End Class

@@ -56,6 +56,19 @@ Friend Module UI
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>Runs action like Run and returns the lines the program wrote to stderr meanwhile.</summary>
+    Public Function StderrOf(action As Action) As String()
+        Dim said As New IO.StringWriter()
+        Dim stderr = Console.Error
+        Console.SetError(said)
+        Try
+            Run(action)
+        Finally
+            Console.SetError(stderr)
+        End Try
+        Return said.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     ''' <summary>The program's main window (My.Forms' Form1), started as the program starts it.</summary>
     Public Function MainForm() As Form1
         Dim f As Form1 = Global.talking.My.MyProject.Forms.Form1
