@@ -617,7 +617,7 @@ Partial Public Class Form1
     Private Sub s_kanjiKensaku()
 
         ' IME が選択範囲（henkanji_starKasol から henkanji_selectKasol_long 文字）を変換した後の単語の長さ
-        sMojiLength = henkanji_selectKasol_long - (henkanmae_bun_Long - CShort(RichTextBox1.Text.Length))
+        sMojiLength = henkanji_selectKasol_long - (henkanmae_bun_Long - RichTextBox1.Text.Length)
 
         Call s_Kensaku(RichTextBox1.Text.Substring(henkanji_starKasol, sMojiLength))
 

@@ -39,7 +39,7 @@ Partial Public Class Form1
     Private SR, SG, SB As Short
     Private Haichi As Short
     Private Moji_haichi As Short
-    Private myKoe_name_Eng As String = ""
+    Private myKoe_name_Eng As String
     Private clip_Yomi As Boolean
     Private blnSubmoji As Boolean
     Private kubun_start_flug As Boolean
