@@ -174,7 +174,7 @@ Partial Public Class Form1
         i = 0
         uzuMoji = ""
         uzuMoji = My.Resources.mojidata
-        bunMoji = uzuMoji.Split(vbCrLf)
+        bunMoji = Split(uzuMoji, vbCrLf)
         For j = LBound(bunMoji) To UBound(bunMoji)
             ' Every line of mojidata must split into at least six "#" fields. A shorter line,
             ' including an empty last one, raises IndexOutOfRangeException.

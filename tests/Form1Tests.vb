@@ -10,6 +10,9 @@ Public Class Form1Tests
                 Assert.Equal(New Point(5, 117), f.Panel4.Location)
                 Assert.Equal(New Point(385, 117), f.Panel2.Location)
                 Assert.Equal(600, f.Height)
+                'キー配置の各行の先頭（キー番号）に改行が残らない
+                Dim keys = CType(GetType(Form1).GetField("mojiDB", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), String(,))
+                Assert.Equal({"0", "1", "2"}, {keys(0, 0), keys(0, 1), keys(0, 2)})
                 ClearText()
                 Choose(f.RadioButton6)
                 '区分 0（共通）の文章だけ
