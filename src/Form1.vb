@@ -65,10 +65,11 @@ Partial Public Class Form1
         End If
         My.Settings.myspeed_N_Eng = Speed_N_Eng
 
-        ' toroku_Bun is only ever set True here. An unchecked RadioButton12 leaves the stored
-        ' value unchanged.
+        ' toroku_Bun follows RadioButton12, checked or not.
         If RadioButton12.Checked Then
             My.Settings.toroku_Bun = True
+        Else
+            My.Settings.toroku_Bun = False
         End If
 
         My.Settings.setsPeed = Speed_N

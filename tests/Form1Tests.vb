@@ -23,6 +23,41 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub Start_WithoutTheDataFolder_MovesItInFromAnotherVolume()
+        'C:\q_talk_E がなければ、作業フォルダ（/dev/shm、別のボリューム）の親にある q_talk_E を移す
+        Dim here = IO.Directory.GetCurrentDirectory()
+        Dim there = "/dev/shm"
+        Dim files = {"C:\q_talk_E\data\bunrei.txt", "C:\q_talk_E\data\hpdata.txt", "C:\q_talk_E\phont\aq_f1c.phont"}
+        IO.Directory.CreateDirectory(there & "\q_talk_E")
+        IO.Directory.CreateDirectory(IO.Path.Combine(there, "C:\q_talk_E\data"))
+        For Each name In files
+            IO.File.Copy(name, IO.Path.Combine(there, name))
+        Next
+        Messages.Clear()
+        Answer = DialogResult.Yes
+        Try
+            Run(Sub()
+                    CloseMainForm()
+                    IO.Directory.SetCurrentDirectory(there)
+                    Assert.NotEqual(0, MainForm().ListView1.Items.Count)
+                    CloseMainForm()
+                End Sub)
+            Assert.StartsWith("音声ファイルをCドライブへ移動します", Messages.Single())
+            Assert.True(IO.Directory.Exists(IO.Path.Combine(there, "C:\q_talk_E")))
+            Assert.False(IO.Directory.Exists(there & "\q_talk_E"))
+        Finally
+            Answer = DialogResult.OK
+            IO.Directory.SetCurrentDirectory(here)
+            For Each d In {there & "\q_talk_E", IO.Path.Combine(there, "C:\q_talk_E"), IO.Path.Combine(there, "C:\q_talk_E\data")}
+                If IO.Directory.Exists(d) Then IO.Directory.Delete(d, True)
+            Next
+            For Each name In files
+                IO.File.Delete(IO.Path.Combine(there, name))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Flick_CentreThenSlideToUpperLeft_TypesAiAndSearchesIt()
         Messages.Clear()
         Run(Sub()
