@@ -120,9 +120,9 @@ Public Class Form4
             With Form1
                 For j As Int16 = 0 To UBound(.strBunrei, 2)
                     ' Only the first entry whose Japanese or English text equals shusei_Word is
-                    ' offered for change. "Yes" overwrites it, and "No" appends a copy as a new
-                    ' entry.
-                    If shusei_Word = .strBunrei(0, j) OrElse shusei_Word = .strBunrei(3, j) Then
+                    ' offered for change; an empty shusei_Word (no incoming sentence) matches none.
+                    ' "Yes" overwrites it, and "No" appends a copy as a new entry.
+                    If shusei_Word <> "" AndAlso (shusei_Word = .strBunrei(0, j) OrElse shusei_Word = .strBunrei(3, j)) Then
                         result = MessageBox.Show("登録済み文章があります。登録文章を変更する場合は⇒「はい」" & vbCrLf _
                                                  & "新しい文章として登録する場合は⇒「いいえ」のボタンを押してください", "登録・変更", MessageBoxButtons.YesNo)
                         If result = DialogResult.Yes Then

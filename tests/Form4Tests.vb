@@ -70,6 +70,18 @@ Public Class Form4Tests
                 Assert.Equal(count + 2, f.strBunrei.GetLength(1))
                 Assert.Equal("よろしくお願いします", f.strBunrei(0, count + 1))
                 f4.Close()
+                '文なしで開き、英語のない文章を続けて登録しても、前の文章の変更にはならない
+                f.ToolStripStatusLabel1.Text = ""
+                f4 = OpenForm4("")
+                Answer = DialogResult.Yes
+                For Each bun In {"雨は嫌いです", "雷は嫌いです"}
+                    f4.TextBox1.Text = bun
+                    f4.RadioButton5.Checked = True  '嫌い
+                    f4.Button5.PerformClick()
+                Next
+                Answer = DialogResult.OK
+                Assert.Equal({"雨は嫌いです", "雷は嫌いです"}, {f.strBunrei(0, count + 2), f.strBunrei(0, count + 3)})
+                f4.Close()
                 Choose(f.RadioButton6)
                 CloseMainForm()
             End Sub)
