@@ -161,8 +161,8 @@ Partial Public Class Form1
                 If fileYes = False Then
                     MessageBox.Show("音声ファイル「q_talk64」がありませんので設定できませんでした。フォームを閉じ、確認して再起動してください。")
                 Else
-                    ' Directory.Move works only within one volume.
-                    System.IO.Directory.Move(dir_path & "\q_talk_E", "C:\q_talk_E")
+                    ' MoveDirectory also moves across volumes (it copies, then deletes).
+                    My.Computer.FileSystem.MoveDirectory(dir_path & "\q_talk_E", "C:\q_talk_E")
 
                 End If
             End If
@@ -415,9 +415,9 @@ Partial Public Class Form1
             j += 1
         Next
         ListView1.EndUpdate()
-        ' UBound gives the last index, so with 10 examples the labels show 9.
-        Label4.Text = UBound(strBunrei, 2) '総数
-        Label5.Text = UBound(strBunrei, 2)
+        ' UBound gives the last index, so the count is one more.
+        Label4.Text = UBound(strBunrei, 2) + 1 '総数
+        Label5.Text = UBound(strBunrei, 2) + 1
     End Sub
 
     Private Sub PictureBox1_ContextMenuStripChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.ContextMenuStripChanged

@@ -240,7 +240,7 @@ Public Class Form4
                     inri = w2.Replace("/", "")
                     rom = inri.Replace("'", "")
                     rom2 = rom.Replace("。", "")
-                    inri = rom.Replace("_", "")
+                    inri = rom2.Replace("_", "")
                     yomi = StrConv(inri, vbHiragana)
                 End If
             End If
@@ -257,7 +257,7 @@ Public Class Form4
                     inri = w2.Replace("/", "")
                     rom = inri.Replace("'", "")
                     rom2 = rom.Replace("。", "")
-                    inri = rom.Replace("_", "")
+                    inri = rom2.Replace("_", "")
                     yomi = StrConv(inri, vbHiragana)
                 End If
             End If
@@ -306,9 +306,10 @@ Public Class Form4
         End If
 1:
 
-        ' Any other kubun_data value leaves the current radio selection unchanged.
+        ' Any other kubun_data value leaves the current radio selection unchanged. 全部 is
+        ' stored as 0 by s_touroku.
         Select Case Form1.kubun_data
-            Case 1 '全部
+            Case 0, 1 '全部
                 RadioButton1.Checked = True
             Case 5 '挨拶
                 RadioButton2.Checked = True
@@ -414,7 +415,7 @@ Public Class Form4
             inri = w2.Replace("/", "")
             rom = inri.Replace("'", "")
             rom2 = rom.Replace("。", "")
-            inri = rom.Replace("_", "")
+            inri = rom2.Replace("_", "")
             yomi = StrConv(inri, vbHiragana)
             TextBox2.Text = yomi
         End If
