@@ -154,8 +154,8 @@ Partial Public Class Form1
         'ファイルチェック
         Dim fileYes As Boolean = System.IO.Directory.Exists("C:\q_talk_E")
         If fileYes = False Then
-            Dim result3 As Long = MessageBox.Show("音声ファイルをCドライブへ移動します。自分で移動する場合は「いいえ」を選択してください。", "ファイル移動", MessageBoxButtons.YesNo)
-            If result3 = vbYes Then
+            Dim result As DialogResult = MessageBox.Show("音声ファイルをCドライブへ移動します。自分で移動する場合は「いいえ」を選択してください。", "ファイル移動", MessageBoxButtons.YesNo)
+            If result = DialogResult.Yes Then
                 Dim dir_path As String = System.IO.Directory.GetCurrentDirectory()
                 fileYes = System.IO.Directory.Exists(dir_path & "\q_talk_E")
                 If fileYes = False Then
@@ -169,13 +169,9 @@ Partial Public Class Form1
         End If
 
         'メインデータの初期化
-        Dim uzuMoji As String = ""
         Dim bunMoji() As String
         Dim tate() As String
-        i = 0
-        uzuMoji = ""
-        uzuMoji = My.Resources.mojidata
-        bunMoji = Split(uzuMoji, vbCrLf)
+        bunMoji = Split(My.Resources.mojidata, vbCrLf)
         For j = LBound(bunMoji) To UBound(bunMoji)
             ' Every line of mojidata must split into at least six "#" fields. A shorter line,
             ' including an empty last one, raises IndexOutOfRangeException.
@@ -287,7 +283,7 @@ Partial Public Class Form1
         Haichi = My.Settings.ichi
         ' s_haichi keeps the current Top, and s_mojiichi then resets the height and Top. In this
         ' order, horizontal placement comes from Haichi and vertical centring from s_mojiichi.
-        Call s_haichi() '例天ッキー処理の来歴取得後に初期処理と記載。0002
+        Call s_haichi() '作業領域での配置処理の来歴取得後に初期処理と記載。0002
         '文字パネルの来歴の取得
         Moji_haichi = My.Settings.moji_ichi
         Call s_mojiichi()
@@ -302,8 +298,7 @@ Partial Public Class Form1
     End Sub
     Public Sub s_haichi()
         ''前回の配置に戻す，タブレットは中央に
-        Dim 天ッキーサイズ As Integer = Screen.GetWorkingArea(CType(Me, Control)).Height
-        Dim 天ッキー幅 As Integer = Screen.GetWorkingArea(CType(Me, Control)).Width
+        Dim 作業領域の幅 As Integer = Screen.GetWorkingArea(Me).Width
         Dim Formの左上座標 As Integer
         Dim Formの左上縦 As Integer
         'フォームの配置
@@ -311,7 +306,7 @@ Partial Public Class Form1
             Case 0
                 ' CInt rounds halves to even, so a 1365-pixel working area and an 800-pixel form
                 ' give 282. Values other than 0, 1 and 2 leave the form where it is.
-                Formの左上座標 = CInt((天ッキー幅 - Me.Width) / 2)
+                Formの左上座標 = CInt((作業領域の幅 - Me.Width) / 2)
                 Formの左上縦 = Me.Top
                 Me.Location = New Point(Formの左上座標, Formの左上縦)
             Case 1
@@ -319,21 +314,18 @@ Partial Public Class Form1
                 Formの左上縦 = Me.Top
                 Me.Location = New Point(Formの左上座標, Formの左上縦)
             Case 2
-                Formの左上座標 = 天ッキー幅 - Me.Width
+                Formの左上座標 = 作業領域の幅 - Me.Width
                 Formの左上縦 = Me.Top
                 Me.Location = New Point(Formの左上座標, Formの左上縦)
         End Select
     End Sub
     Public Sub s_mojiichi()
-        Dim 天ッキーサイズ As Integer = Screen.GetWorkingArea(CType(Me, Control)).Height
-        Dim 天ッキー幅 As Integer = Screen.GetWorkingArea(CType(Me, Control)).Width
-        Dim Formの左上座標 As Integer
-        Dim Formの左上縦 As Integer
+        Dim 作業領域の高さ As Integer = Screen.GetWorkingArea(Me).Height
         '文字パネルの配置
         '2015/7/27追加
         Me.Height = 600
         ' For a working area 1040 pixels high, Top is (1040 - 600) / 2 = 220.
-        Me.Top = CInt((天ッキーサイズ - 600) / 2)
+        Me.Top = CInt((作業領域の高さ - 600) / 2)
         kakudai_flug = False
 
         ' 0 puts Panel4 on the left and Panel2 on the right, and 1 swaps them. Other values leave
