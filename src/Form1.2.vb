@@ -60,9 +60,9 @@ Partial Public Class Form1
     ''' This draws one 2x2 cluster at a 60-pixel pitch from bIchiX and bIchiY, and loads its strings
     ''' into arry.
     ''' </summary>
-    Public sub hyoji()
+    Public Sub hyoji()
         '背景を消す
-        PictureBox1.refresh()
+        PictureBox1.Refresh()
 
         Dim g As Graphics = PictureBox1.CreateGraphics()
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
@@ -279,9 +279,6 @@ Partial Public Class Form1
 
             kasolFlug = True
 
-            s1 = ""
-            s2 = ""
-
             '       ｔｅｘｔ１・・・カーソル手前で文章を分離
             '       ｔｅｘｔ２・・・カーソルの背後で文章を分離
             '       間の色づけ文字を分離
@@ -306,7 +303,7 @@ Partial Public Class Form1
             RichTextBox1.Text = s1 & arry(mIchi) & s2
 
             RichTextBox1.Focus()
-            RichTextBox1.Select(CInt(startKasol), CInt(selectKasol_long))   '文章検索用にカーソルの位置を記憶します
+            RichTextBox1.Select(startKasol, selectKasol_long)   '文章検索用にカーソルの位置を記憶します
 
             ''文字列の設置が終わり次第、PC上で実行されている検索機能を作動させます
             Call s_Kensaku(RichTextBox1.SelectedText)           ''
@@ -393,7 +390,7 @@ Partial Public Class Form1
 
 
     '②***************文章の検索*********************
-    Public sub s_Kensaku(ByVal selectMoji As String)
+    Public Sub s_Kensaku(ByVal selectMoji As String)
         ' i counts the rows added and also indexes the newest row. That only holds because the
         ' list is cleared first.
         Dim i As Short
@@ -604,7 +601,7 @@ Partial Public Class Form1
         kanji_Flug = False
 
         RichTextBox1.Focus()
-        RichTextBox1.Select(CInt(startKasol), CInt(selectKasol_long))   '文章検索用にカーソルの位置を記憶します
+        RichTextBox1.Select(startKasol, selectKasol_long)   '文章検索用にカーソルの位置を記憶します
 
         '     IME確定（実際には無変換ボタンによるものです；＿；）
         '        'VBAでは作成不可能なIMEからの返信を戻すという命令ボタンの設置
@@ -629,7 +626,7 @@ Partial Public Class Form1
         selectKasol_long = 0
 
         RichTextBox1.Focus()
-        RichTextBox1.Select(CInt(startKasol), CInt(selectKasol_long))
+        RichTextBox1.Select(startKasol, selectKasol_long)
 
         Label1.Text = CStr(startKasol)
         Label2.Text = CStr(selectKasol_long)
@@ -652,7 +649,7 @@ Partial Public Class Form1
         selectKasol_long = 0
 
         RichTextBox1.Focus()
-        RichTextBox1.Select(CInt(startKasol), CInt(selectKasol_long))   '文章検索用にカーソルの位置を記憶します
+        RichTextBox1.Select(startKasol, selectKasol_long)   '文章検索用にカーソルの位置を記憶します
         '        'VBAでは作成不可能なIMEからの返信を戻すという命令ボタンの設置
         keybd_event(&HD, &H0, 0, 0)    'DLLで「ENTERKEY」を作動させます(VK_RETURN 0x0D)
         Call s_Kensaku_modoshi()
@@ -684,7 +681,7 @@ Partial Public Class Form1
             selectKasol_long = 0
 
             RichTextBox1.Focus()
-            RichTextBox1.Select(CInt(startKasol), CInt(selectKasol_long))   '文章検索用にカーソルの位置を記憶します
+            RichTextBox1.Select(startKasol, selectKasol_long)   '文章検索用にカーソルの位置を記憶します
 
             Label1.Text = CStr(startKasol)
             Label2.Text = CStr(selectKasol_long)
@@ -775,8 +772,8 @@ Partial Public Class Form1
     '拡大（作業領域の高さいっぱい）と元に戻す
     Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton16.Click
         If kakudai_flug = False Then
-            Me.Top = Screen.GetWorkingArea(CType(Me, Control)).Top
-            Me.Height = Screen.GetWorkingArea(CType(Me, Control)).Height
+            Me.Top = Screen.GetWorkingArea(Me).Top
+            Me.Height = Screen.GetWorkingArea(Me).Height
             kakudai_flug = True
         Else
             Call s_mojiichi()
