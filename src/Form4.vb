@@ -47,7 +47,6 @@ Public Class Form4
             End If
             filename = "C:\q_talk_E\data\hpdata.txt"
             Dim iL As Integer = 0
-            file = Nothing
 
             ListBox1.Items.Clear()
 
@@ -79,11 +78,7 @@ Public Class Form4
         Try
             Dim file As System.IO.StreamWriter
             Dim c1 As String
-            Dim c2 As String
 
-            file = Nothing
-            c1 = ""
-            c2 = ""
             file = New StreamWriter("C:\q_talk_E\data\hpdata.txt", False, System.Text.Encoding.GetEncoding("shift_jis"))
             c1 = TextBox4.Text & vbCrLf
 
@@ -228,7 +223,7 @@ Public Class Form4
             Else
                 toroku_Word = Form1.ToolStripStatusLabel1.Text
                 If koE <> "" Then
-                    Dim w2, inri, rom, rom2 As String
+                    Dim w2 As String
                     Dim P As Integer
                     w2 = koE
                     ' InStr is 1-based and gives 0 when "あ" is absent. The text is cut only when
@@ -237,28 +232,20 @@ Public Class Form4
                     If P > 5 Then
                         w2 = w2.Substring(0, P - 1)
                     End If
-                    inri = w2.Replace("/", "")
-                    rom = inri.Replace("'", "")
-                    rom2 = rom.Replace("。", "")
-                    inri = rom2.Replace("_", "")
-                    yomi = StrConv(inri, vbHiragana)
+                    yomi = StrConv(w2.Replace("/", "").Replace("'", "").Replace("。", "").Replace("_", ""), vbHiragana)
                 End If
             End If
         Else
             If toroku_Word = Form1.ToolStripStatusLabel1.Text Then
                 If koE <> "" Then
-                    Dim w2, inri, rom, rom2 As String
+                    Dim w2 As String
                     Dim P As Integer
                     w2 = koE
                     P = InStr(w2, "あ")
                     If P > 5 Then
                         w2 = w2.Substring(0, P - 1)
                     End If
-                    inri = w2.Replace("/", "")
-                    rom = inri.Replace("'", "")
-                    rom2 = rom.Replace("。", "")
-                    inri = rom2.Replace("_", "")
-                    yomi = StrConv(inri, vbHiragana)
+                    yomi = StrConv(w2.Replace("/", "").Replace("'", "").Replace("。", "").Replace("_", ""), vbHiragana)
                 End If
             End If
         End If
@@ -405,18 +392,14 @@ Public Class Form4
         'SALTでの読みの取り込み
         If koE = "" Then
         Else
-            Dim w2, inri, rom, rom2, yomi As String
+            Dim w2, yomi As String
             Dim P As Integer
             w2 = koE
             P = InStr(w2, "あ")
             If P > 5 Then
                 w2 = w2.Substring(0, P - 1)
             End If
-            inri = w2.Replace("/", "")
-            rom = inri.Replace("'", "")
-            rom2 = rom.Replace("。", "")
-            inri = rom2.Replace("_", "")
-            yomi = StrConv(inri, vbHiragana)
+            yomi = StrConv(w2.Replace("/", "").Replace("'", "").Replace("。", "").Replace("_", ""), vbHiragana)
             TextBox2.Text = yomi
         End If
 
