@@ -66,11 +66,7 @@ Partial Public Class Form1
         My.Settings.myspeed_N_Eng = Speed_N_Eng
 
         ' toroku_Bun follows RadioButton12, checked or not.
-        If RadioButton12.Checked Then
-            My.Settings.toroku_Bun = True
-        Else
-            My.Settings.toroku_Bun = False
-        End If
+        My.Settings.toroku_Bun = RadioButton12.Checked
 
         My.Settings.setsPeed = Speed_N
         My.Settings.setMoji = blnSubmoji
